@@ -1,0 +1,10 @@
+Module Program2
+
+    ''' <summary>
+    ''' Windows Forms needs an STA thread; this attribute only counts on the entry point.
+    ''' </summary>
+    <STAThread()> Private Sub Main()
+        Program.Main()
+    End Sub
+
+End Module

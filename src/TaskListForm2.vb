@@ -1,0 +1,41 @@
+Partial Class TaskListForm2
+
+    Private Sub frmLOG_Load(sender As Object, e As EventArgs)
+
+        Icon = AppResources.CreateIcon()
+
+        Text = AppUtilities.BuildHomeUrl() + " TASKLISTLOG"
+
+        System.Windows.Forms.Application.DoEvents()
+
+        viewFILE()
+
+
+    End Sub
+
+    Private Sub viewFILE()
+
+        tbOUTPUT.Clear()
+
+        Dim iRow As Integer = 0
+
+
+        ' Rows count from zero, and each task takes four lines: number and subject, ID,
+        ' predecessor, then a blank line.
+        For Each tTASK In AppState.TASKLisX.Tasks
+
+            tbOUTPUT.AppendText(iRow.ToString() + ": " + tTASK.Subject + System.Environment.NewLine)
+            tbOUTPUT.AppendText("ID: " + tTASK.ID + System.Environment.NewLine)
+            tbOUTPUT.AppendText("PREDECESSOR: " + tTASK.Predecessor + System.Environment.NewLine)
+            tbOUTPUT.AppendText(System.Environment.NewLine)
+            iRow = iRow + 1
+        Next
+
+
+
+    End Sub
+
+    Private Sub frmLOG_FormClosed(sender As Object, e As FormClosedEventArgs)
+        Dispose()
+    End Sub
+End Class
