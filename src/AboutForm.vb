@@ -2,7 +2,7 @@ Friend NotInheritable Class AboutForm
 
 #Region "███████████████████████████████████████████████████[ LOAD / CLOSE ]"
     Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = AppResources.bririRex
+        Me.Icon = AppResources.GetIcon()
         Me.Text = AppUtilities.BuildHomeUrl() + " | ABOUT"
         Application.DoEvents()
         With Me

@@ -8,7 +8,7 @@ Friend NotInheritable Class AppUtilities
         Dim sb As New Text.StringBuilder(String.Empty)
 
         ' Nothing is opened when no network is available.
-        If Not ApplicationAccessors.GetPrimaryForm().Network.IsAvailable Then
+        If Not My.Computer.Network.IsAvailable Then
             Exit Sub
         End If
 
@@ -172,7 +172,7 @@ Friend NotInheritable Class AppUtilities
     Public Shared Sub EnsureDirectory(ByVal strPatch As String)
         ' Does nothing when the directory already exists.
         If Not System.IO.Directory.Exists(strPatch) Then
-            ApplicationAccessors.GetPrimaryForm().FileSystem.CreateDirectory(strPatch)
+            My.Computer.FileSystem.CreateDirectory(strPatch)
         End If
     End Sub
     ''' <summary>
@@ -201,7 +201,7 @@ Friend NotInheritable Class AppUtilities
         For Each tn In tnNode.Nodes
             ' The first saved entry with a matching ID wins. Expanded 1 expands and any other
             ' value collapses. Nodes with no saved entry keep their current state.
-            For Each NodeTV As clsCLASSES.clsNODETV In AppState.User.Nodes
+            For Each NodeTV As clsCLASSES.clsNODETV In AppState.nsDBUser.Nodes
                 If NodeTV.ID = CStr(tn.Tag) Then
                     If NodeTV.Expanded = 1 Then
                         tn.Expand()
@@ -312,9 +312,9 @@ Friend NotInheritable Class AppUtilities
         Dim tn As TaskNode
         Dim tnc As Windows.Forms.TreeNodeCollection = tv.Nodes
 
-        ' FoundCount restarts at 0 and counts only descendants of top-level nodes; top-level nodes
+        ' nsSearchCount restarts at 0 and counts only descendants of top-level nodes; top-level nodes
         ' themselves are never tested.
-        AppState.FoundCount = 0
+        AppState.nsSearchCount = 0
 
         For Each tn In tnc
             HighlightChildMatches(tv, tn, strFinding, clrFinding)
@@ -334,7 +334,7 @@ Friend NotInheritable Class AppUtilities
             If tn.Text.ToLower.Contains(strFinding) Then
                 tn.EnsureVisible()
                 tn.BackColor = clrFinding
-                AppState.FoundCount += 1
+                AppState.nsSearchCount += 1
             End If
             HighlightChildMatches(tv, tn, strFinding, clrFinding)
         Next
@@ -428,7 +428,7 @@ Friend NotInheritable Class AppUtilities
         Dim intTaskPriority As Integer = 0
 
         ' The first task with the ID wins; 0 when none matches.
-        For Each ts In AppState.Database.Tasks
+        For Each ts In AppState.nsDBTask.Tasks
             If ts.ID = strID Then
                 intTaskPriority = ts.Priority
                 Exit For
@@ -442,7 +442,7 @@ Friend NotInheritable Class AppUtilities
         Dim intTaskProcess As Integer = 0
 
         ' The first task with the ID wins; 0 when none matches.
-        For Each ts In AppState.Database.Tasks
+        For Each ts In AppState.nsDBTask.Tasks
             If ts.ID = strID Then
                 intTaskProcess = ts.Progress
                 Exit For
@@ -537,7 +537,7 @@ Friend NotInheritable Class AppUtilities
         Dim result As Boolean = False
 
         Try
-            For Each child In AppState.Database.Tasks
+            For Each child In AppState.nsDBTask.Tasks
                 Select Case child.Predecessor
                     ' A task goes under the node whose ID equals its Predecessor, and its own
                     ' children are then added below it by recursion.

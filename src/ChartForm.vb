@@ -49,7 +49,7 @@ Friend Class ChartForm
 #Region "Private Events"
 
     Private Sub ChartForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Me.Icon = AppResources.App_Icon()
+        Me.Icon = AppResources.GetIcon()
         Me.Text = AppUtilities.BuildHomeUrl() & " - LỊCH BIỂU"
 
         Application.DoEvents()

@@ -47,7 +47,7 @@ Friend Class MainForm2
     Private Sub MainForm2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' выставление заголовка
-        Me.Icon = AppResources.GetFormIcon()
+        Me.Icon = AppResources.GetIcon()
         Me.Text = AppUtilities.BuildHomeUrl() & StringLookup.GetString(-221895458)
 
         ' выполнение прочих обязательных действий
@@ -73,7 +73,7 @@ Friend Class MainForm2
 
         ' запуск возможностей tray и ее иконки
         TrayIcon.Text = AppUtilities.BuildHomeUrl()
-        TrayIcon.Icon = AppResources.GetFormIcon()
+        TrayIcon.Icon = AppResources.GetIcon()
         TrayIcon.Visible = True
 
         ' установка окна
@@ -83,7 +83,7 @@ Friend Class MainForm2
         RefreshTimer.Start()
 
         ' проверяем полную базу
-        AppState.nsFileToDBXML = AppState.gsROOT_FULL & StringLookup.GetString(-221895484)
+        AppState.nsFileToDBXML = AppState.configPATH & StringLookup.GetString(-221895484)
         ' An empty database is written first, so the LoadDatabase call below always has a file to
         ' read.
         If Not IO.File.Exists(AppState.nsFileToDBXML) Then
@@ -98,7 +98,7 @@ Friend Class MainForm2
         End If
 
         ' проверяем базу пользователя
-        AppState.nsFileToUserXML = AppState.gsROOT_USER & StringLookup.GetString(-221895929)
+        AppState.nsFileToUserXML = AppState.configPATH & StringLookup.GetString(-221895929)
         ' Same for the user file: create it if missing, then load it.
         If Not IO.File.Exists(AppState.nsFileToUserXML) Then
             AppUtilities.SaveUser(AppState.nsFileToUserXML, AppState.nsDBUser)

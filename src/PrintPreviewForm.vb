@@ -90,7 +90,7 @@ Friend NotInheritable Class PrintPreviewForm
 
     Private Sub PrintPreviewForm_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
-        Icon = AppResources.AppIcon
+        Icon = AppResources.GetIcon()
         Text = AppUtilities.BuildHomeUrl() + StringLookup.GetString(-221896550)
 
         Application.DoEvents()

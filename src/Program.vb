@@ -1,7 +1,7 @@
 Public NotInheritable Class Program
 
     Private Shared Sub Init()
-        AppState.NSIMODE = False
+        AppState.nsDebugMode = False
     End Sub
 
     <STAThread()> _

@@ -5,7 +5,7 @@ Friend Class SplashForm
 
 #Region "Private Events"
     Private Sub SplashForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Me.Icon = AppResources.App_Icon()
+        Me.Icon = AppResources.GetIcon()
         Me.Text = AppUtilities.BuildHomeUrl() & " - GIỚI THIỆU"
 
         Application.DoEvents()

@@ -88,9 +88,9 @@ Friend Class TaskEditForm
         If Task.Subject <> String.Empty Then
 
             If Mode = StringLookup.GetString(-221895734) Then
-                AppState.ObjCursoActual.TaskAdd(Task)
+                AppState.nsDBTask.TaskAdd(Task)
             ElseIf Mode = StringLookup.GetString(-221895848) Then
-                For Each _tk As clsTASK In AppState.ObjCursoActual.Tasks
+                For Each _tk As clsTASK In AppState.nsDBTask.Tasks
                     If _tk.ID = Task.ID Then
                         _tk = Task
                         Exit For
@@ -98,7 +98,7 @@ Friend Class TaskEditForm
                 Next
             End If
 
-            AppUtilities.SaveDatabase(AppState.TaskPath, AppState.ObjCursoActual)
+            AppUtilities.SaveDatabase(AppState.nsFileToDBXML, AppState.nsDBTask)
             Me.Close()
         Else
             tbSUBJECT.Select()

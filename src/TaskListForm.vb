@@ -8,7 +8,7 @@ Friend NotInheritable Class TaskListForm
         ' Clearing first keeps a repeated call from adding duplicate rows.
         Me.dgvLIST.Rows.Clear()
 
-        For Each task As clsTASK In AppState.NSIMAIN.Tasks
+        For Each task As clsTASK In AppState.nsDBTask.Tasks
             _rowINDEX = Me.dgvLIST.Rows.Add
             ' Cells are looked up by column name, so values still land in the right column after
             ' the user reorders columns.
@@ -28,7 +28,7 @@ Friend NotInheritable Class TaskListForm
     End Sub
 
     Private Sub _LOAD(sender As System.Object, e As System.EventArgs) Handles Me.Load
-        Me.Icon = AppResources.GetMAIN_APP_ICON()
+        Me.Icon = AppResources.GetIcon()
         Me.Text = AppUtilities.BuildHomeUrl() & " BY: "
         System.Windows.Forms.Application.DoEvents()
         RefreshList()

@@ -2,7 +2,7 @@ Partial Class TaskListForm2
 
     Private Sub frmLOG_Load(sender As Object, e As EventArgs)
 
-        Icon = AppResources.CreateIcon()
+        Icon = AppResources.GetIcon()
 
         Text = AppUtilities.BuildHomeUrl() + " TASKLISTLOG"
 
@@ -22,7 +22,7 @@ Partial Class TaskListForm2
 
         ' Rows count from zero, and each task takes four lines: number and subject, ID,
         ' predecessor, then a blank line.
-        For Each tTASK In AppState.TASKLisX.Tasks
+        For Each tTASK In AppState.nsDBTask.Tasks
 
             tbOUTPUT.AppendText(iRow.ToString() + ": " + tTASK.Subject + System.Environment.NewLine)
             tbOUTPUT.AppendText("ID: " + tTASK.ID + System.Environment.NewLine)

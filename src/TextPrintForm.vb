@@ -15,7 +15,7 @@ Partial Class TextPrintForm
 
     Private Sub frmLOG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        Icon = AppResources.CreateIcon()
+        Icon = AppResources.GetIcon()
 
         Text = AppUtilities.BuildHomeUrl() + " LOG DATA"
 

@@ -63,6 +63,12 @@ Public NotInheritable Class clsCLASSES
     <Serializable()> _
  <System.Xml.Serialization.XmlRoot("Node")> _
     Public Class clsNODETV
+        Public Sub New()
+        End Sub
+        Public Sub New(ByVal id As String, ByVal expanded As Integer)
+            Me.ID = id
+            Me.Expanded = expanded
+        End Sub
         Public Property ID As String
         Public Property Expanded As Integer
     End Class
@@ -83,6 +89,14 @@ Public NotInheritable Class clsCLASSES
         Public Property Subject As String
         Public Property Priority As Integer
         Public Property Progress As Integer
+
+        Public NotInheritable Class PNSI
+            Public Enum PRIORITY
+                LOW = -1
+                NORMAL = 0
+                HIGH = 1
+            End Enum
+        End Class
 
     End Class
     <Serializable()> _
