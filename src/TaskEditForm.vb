@@ -101,6 +101,7 @@ Friend Class TaskEditForm
             AppUtilities.SaveDatabase(AppState.nsFileToDBXML, AppState.nsDBTask)
             Me.Close()
         Else
+            tbSUBJECT.BackColor = Color.Red
             tbSUBJECT.Select()
         End If
     End Sub

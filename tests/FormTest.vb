@@ -43,21 +43,22 @@ Public MustInherit Class FormTest
 
     ''' <summary>
     ''' Answers the next modal window whose type is named typeName: a Forms timer, which runs in
-    ''' the dialog's own message loop, finds it and hands it to answer.
+    ''' the dialog's own message loop, finds it and, a tick later, once its Load has run, hands it
+    ''' to answer.
     ''' </summary>
     Protected Shared Sub WhenShown(ByVal typeName As String, ByVal answer As Action(Of Form))
         Dim timer As New Timer With {.Interval = 100}
         Dim tries As Integer = 0
+        Dim seen As Form = Nothing
         AddHandler timer.Tick,
             Sub()
                 tries += 1
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                    If f.Modal AndAlso f.Visible AndAlso f.GetType().Name = typeName Then
-                        timer.Dispose()
-                        answer(f)
-                        Return
-                    End If
-                Next
+                If seen IsNot Nothing Then
+                    timer.Dispose()
+                    answer(seen)
+                    Return
+                End If
+                seen = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f.GetType().Name = typeName)
                 If tries > 100 Then timer.Dispose()
             End Sub
         timer.Start()
@@ -74,6 +75,26 @@ Public MustInherit Class FormTest
     End Sub
 
     Protected ReadOnly Captions As New List(Of String)
+
+    ''' <summary>
+    ''' Pumps messages until condition holds or two seconds have passed, for what the window
+    ''' manager does in its own time.
+    ''' </summary>
+    Friend Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim watch As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+        While Not condition() AndAlso watch.ElapsedMilliseconds < 2000
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Return condition()
+    End Function
+
+    ''' <summary>
+    ''' Calls a handler or an event raiser that is not public, as the control itself would.
+    ''' </summary>
+    Friend Shared Sub Raise(ByVal target As Object, ByVal method As String, ParamArray args As Object())
+        target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, args)
+    End Sub
 
     Friend Shared Function Find(ByVal tv As TreeView, ByVal text As String) As TaskNode
         Return AppUtilities.GetAllNodes(CType(tv.Nodes(0), TaskNode)).First(Function(n) n.Text = text)
