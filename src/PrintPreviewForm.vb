@@ -18,6 +18,9 @@ Friend NotInheritable Class PrintPreviewForm
 
         If PrnDiag.ShowDialog = Windows.Forms.DialogResult.OK Then
 
+            ' Mono's preview leaves its own controller on the document; this one sends the pages
+            ' to the printer.
+            PrnDoc.PrintController = New StandardPrintController()
             PrnDoc.Print()
 
         End If

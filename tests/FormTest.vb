@@ -77,12 +77,12 @@ Public MustInherit Class FormTest
     Protected ReadOnly Captions As New List(Of String)
 
     ''' <summary>
-    ''' Pumps messages until condition holds or two seconds have passed, for what the window
-    ''' manager does in its own time.
+    ''' Pumps messages until condition holds or the time (two seconds unless given) has passed,
+    ''' for what the window manager or the printer does in its own time.
     ''' </summary>
-    Friend Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+    Friend Shared Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal milliseconds As Integer = 2000) As Boolean
         Dim watch As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
-        While Not condition() AndAlso watch.ElapsedMilliseconds < 2000
+        While Not condition() AndAlso watch.ElapsedMilliseconds < milliseconds
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         End While
