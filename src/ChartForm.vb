@@ -48,7 +48,7 @@ Friend Class ChartForm
 
 #Region "Private Events"
 
-    Private Sub ChartForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChartForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = AppResources.GetIcon()
         Me.Text = AppUtilities.BuildHomeUrl() & " - LỊCH BIỂU"
 
@@ -57,7 +57,7 @@ Friend Class ChartForm
         REFRECRT()
     End Sub
 
-    Private Sub ChartForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub ChartForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 

@@ -23,7 +23,7 @@ Friend NotInheritable Class TaskListForm
         dgvLIST.DefaultCellStyle.SelectionForeColor = Color.White
     End Sub
 
-    Private Sub _QUIT(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub _QUIT(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 

@@ -1,6 +1,6 @@
 Partial Class TaskListForm2
 
-    Private Sub frmLOG_Load(sender As Object, e As EventArgs)
+    Private Sub frmLOG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Icon = AppResources.GetIcon()
 
@@ -35,7 +35,7 @@ Partial Class TaskListForm2
 
     End Sub
 
-    Private Sub frmLOG_FormClosed(sender As Object, e As FormClosedEventArgs)
+    Private Sub frmLOG_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Dispose()
     End Sub
 End Class
