@@ -11,21 +11,15 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
     End Enum
 
     Public Enum ChartDashStyle
-        NotSet = 0
         Solid = 5
     End Enum
 
     Public Enum Docking
-        Top = 0
-        Right = 1
         Bottom = 2
-        Left = 3
     End Enum
 
     Public Enum LegendStyle
-        Column = 0
         Row = 1
-        Table = 2
     End Enum
 
     Public MustInherit Class ChartNamedElement
