@@ -65,7 +65,7 @@ Public MustInherit Class FormTest
     End Sub
 
     ''' <summary>
-    ''' Answers the next message box with result and keeps its caption in Caption.
+    ''' Answers the next message box with result and keeps its caption in Captions.
     ''' </summary>
     Protected Sub AnswerMessageBox(ByVal result As DialogResult)
         WhenShown("MessageBoxForm", Sub(f)

@@ -20,7 +20,7 @@ Public Class TaskTests
         Return db.Tasks
     End Function
 
-    Friend Function StartWithTasks() As MainForm2
+    Private Function StartWithTasks() As MainForm2
         Dim frm As MainForm2 = StartMainForm()
         FillEditor("Alpha", high:=True)
         frm.NewTaskButton.PerformClick()
