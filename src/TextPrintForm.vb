@@ -39,8 +39,9 @@ Partial Class TextPrintForm
 
         ' FileMode.Create replaces any existing file, and GetBytes writes UTF-8 with no byte order
         ' mark.
-        Dim fs As FileStream = New FileStream(FilePath, FileMode.Create)
+        Dim fs As FileStream = Nothing
         Try
+            fs = New FileStream(FilePath, FileMode.Create)
 
             strContent = New UTF8Encoding().GetBytes(tbOUTPUT.[Text])
 
@@ -51,7 +52,7 @@ Partial Class TextPrintForm
         Catch
             MessageBox.Show("UNABLE TO SAVE FILE!", "PROBLEM", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            fs.Close()
+            If fs IsNot Nothing Then fs.Close()
 
         End Try
 
@@ -60,10 +61,6 @@ Partial Class TextPrintForm
 
     Private Sub btPRINT_Click(sender As Object, e As EventArgs) Handles btPRINT.Click
 
-
-        ' PrintPage consumes this copy page by page, so it is refilled from the text box before
-        ' every preview.
-        strCURRDATA = tbOUTPUT.Text
 
         prnDOC.DocumentName = "PRINT LOG"
         prnDOC.PrinterSettings.PrintRange = PrintRange.AllPages
@@ -123,6 +120,14 @@ Partial Class TextPrintForm
 
 
     'PRINT EVENT HANDLERS AND METHODS
+    Private Sub prnBEGINPRINT(sender As Object, e As PrintEventArgs) Handles prnDOC.BeginPrint
+
+        ' PrintPage consumes this copy page by page, so it is refilled from the text box before
+        ' every pass: the preview's, and the print's after it.
+        strCURRDATA = tbOUTPUT.Text
+
+    End Sub
+
     Private Sub prnPRINTPAGE(sender As Object, e As PrintPageEventArgs) Handles prnDOC.PrintPage
 
         Dim charsOnPage As Integer

@@ -67,6 +67,13 @@ Public Class DebugTests
         Dim db As New clsDATABASE
         Assert.True(AppUtilities.LoadDatabase(AppState.nsFileToDBXML, db))
         Assert.Equal("Gamma", db.Tasks(1).Subject)
+
+        ' A file that another holds locked is reported, not thrown.
+        Using lock As New FileStream(AppState.nsFileToDBXML, FileMode.Open, FileAccess.Read, FileShare.None)
+            AnswerMessageBox(DialogResult.OK)
+            view.BtSAVE.PerformClick()
+        End Using
+        Assert.Equal({"SAVED", "PROBLEM"}, Captions)
     End Sub
 
     <Fact>

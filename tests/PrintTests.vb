@@ -181,5 +181,7 @@ Public Class PrintTests
         frm.btPRINT.PerformClick()
 
         Assert.InRange(pages, 2, 30)
+        ' The preview's print button prints the document again, after the preview used up its pages.
+        Assert.Equal(pages, RenderPages(frm.prnDOC).Length)
     End Sub
 End Class
