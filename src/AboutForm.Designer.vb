@@ -143,7 +143,7 @@ Partial Class AboutForm
         Me.EulaTab.Padding = New System.Windows.Forms.Padding(3)
         Me.EulaTab.Size = New System.Drawing.Size(446, 304)
         Me.EulaTab.TabIndex = 1
-        Me.EulaTab.Text = "CREDITS"
+        Me.EulaTab.Text = "LICENSE"
         Me.EulaTab.UseVisualStyleBackColor = True
         '
         'EulaText
@@ -164,7 +164,7 @@ Partial Class AboutForm
         Me.CreditsTab.Padding = New System.Windows.Forms.Padding(3)
         Me.CreditsTab.Size = New System.Drawing.Size(446, 304)
         Me.CreditsTab.TabIndex = 2
-        Me.CreditsTab.Text = "LICENSE"
+        Me.CreditsTab.Text = "CREDITS"
         Me.CreditsTab.UseVisualStyleBackColor = True
         '
         'CreditsText
