@@ -188,6 +188,8 @@ Friend Class MainForm2
                 Exit Sub
             End If
         Next
+        ' No task matched, so the editor was never shown and is released here.
+        frm_.Dispose()
 
     End Sub
 

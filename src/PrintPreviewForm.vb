@@ -64,6 +64,7 @@ Friend NotInheritable Class PrintPreviewForm
         Dim rpFont As New Font(StringLookup.GetString(-221893284), 10, FontStyle.Regular)
 
         e.Graphics.DrawString(AppUtilities.BuildHomeUrl() & StringLookup.GetString(-221896612), rpFont, Brushes.Blue, e.MarginBounds.Left, e.MarginBounds.Top - 25)
+        rpFont.Dispose()
 
         Dim rpFont2 As New Font(StringLookup.GetString(-221893284), 10, FontStyle.Regular)
 
@@ -71,6 +72,7 @@ Friend NotInheritable Class PrintPreviewForm
                               & System.DateTime.Now.ToShortDateString() _
                               & StringLookup.GetString(-221893360) & System.DateTime.Now.ToShortTimeString _
                               & StringLookup.GetString(-221896599) & printedPages.ToString, rpFont2, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Bottom + 5)
+        rpFont2.Dispose()
 
         ' FormatRange returns the first character that did not fit, so the next page continues
         ' from there.
