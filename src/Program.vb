@@ -93,7 +93,7 @@ Public NotInheritable Class Program
         strERR = strERR + "--------------------------------------------------------" + Environment.NewLine
 
 
-        Dim frmELOG As New MainForm()
+        Dim frmELOG As New ErrorReportForm()
 
         frmELOG.InfoText = "APPLICATION EXIT"
 
@@ -121,7 +121,7 @@ Public NotInheritable Class Program
 
         strERR = strERR + "--------------------------------------------------------" + Environment.NewLine
 
-        Dim frmELOG As New MainForm()
+        Dim frmELOG As New ErrorReportForm()
 
         frmELOG.InfoText = "APPLICATION EXIT"
 

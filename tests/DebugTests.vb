@@ -121,10 +121,10 @@ Public Class DebugTests
     <Fact>
     Public Sub UnhandledErrorIsShownWithItsTextAndTheProgramExits()
         Dim shown As String = Nothing
-        WhenShown("MainForm", Sub(f)
-                                  shown = CType(f, MainForm).rtbDETAILS.Text
-                                  f.Close()
-                              End Sub)
+        WhenShown("ErrorReportForm", Sub(f)
+                                         shown = CType(f, ErrorReportForm).rtbDETAILS.Text
+                                         f.Close()
+                                     End Sub)
         Dim handler As Reflection.MethodInfo = GetType(Program).GetMethod("Thread_ThreadException", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
         Dim other As New Form
         other.Show()

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class MainForm
+Partial Class ErrorReportForm
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -88,7 +88,7 @@ Partial Class MainForm
         Me.TabPage2.Text = "Details"
         Me.TabPage2.UseVisualStyleBackColor = True
         '
-        'MainForm
+        'ErrorReportForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
