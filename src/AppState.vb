@@ -4,7 +4,7 @@
 Friend NotInheritable Class AppState
     Public Shared nsDebugMode As Boolean
     Public Shared FULL_APP_SESSION4X As SplashForm
-    Public Shared FULL_CONFIGx4 As MainForm2
+    Public Shared FULL_CONFIGx4 As MainForm
     Public Shared configROOT As String
     Public Shared configPATH As String
     Public Shared logPATH As String

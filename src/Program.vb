@@ -53,7 +53,7 @@ Public NotInheritable Class Program
         AppUtilities.EnsureDirectory(AppState.incPATH)
         AppUtilities.EnsureDirectory(AppState.insPATH)
 
-        AppState.FULL_CONFIGx4 = New MainForm2()
+        AppState.FULL_CONFIGx4 = New MainForm()
 
         ' Blocks until the main form closes; only then does CLEAN_UPX4 run.
         System.Windows.Forms.Application.Run(AppState.FULL_CONFIGx4)

@@ -4,13 +4,13 @@ Public Class DebugTests
     ''' <summary>
     ''' The main window in debug mode, on a saved plan of a task with a subtask.
     ''' </summary>
-    Private Function StartInDebugMode() As MainForm2
+    Private Function StartInDebugMode() As MainForm
         Dim db As New clsDATABASE With {.Name = "Plan"}
         db.TaskAdd(New clsTASK With {.Predecessor = db.ID, .Subject = "Alpha"})
         db.TaskAdd(New clsTASK With {.Predecessor = db.Tasks(0).ID, .Subject = "Beta"})
         AppUtilities.SaveDatabase(Folder & StringLookup.GetString(-221895484), db)
         AppState.nsDebugMode = True
-        Dim frm As MainForm2 = StartMainForm()
+        Dim frm As MainForm = StartMainForm()
         Assert.True(frm.DebugMenu.Visible)
         Return frm
     End Function
@@ -22,7 +22,7 @@ Public Class DebugTests
 
     <Fact>
     Public Sub TasksViewListsEveryTaskAndIsReleasedOnClose()
-        Dim frm As MainForm2 = StartInDebugMode()
+        Dim frm As MainForm = StartInDebugMode()
         frm.DebugTasksMenuItem.PerformClick()
 
         Dim view As TaskListForm2 = Opened(Of TaskListForm2)()
@@ -36,7 +36,7 @@ Public Class DebugTests
 
     <Fact>
     Public Sub ListViewHasOneRowPerTaskAndIsReleasedOnClose()
-        Dim frm As MainForm2 = StartInDebugMode()
+        Dim frm As MainForm = StartInDebugMode()
         frm.DebugListMenuItem.PerformClick()
 
         Dim view As TaskListForm = Opened(Of TaskListForm)()
@@ -50,7 +50,7 @@ Public Class DebugTests
 
     <Fact>
     Public Sub XmlViewsShowTheFilesAndSaveWritesTheEditBack()
-        Dim frm As MainForm2 = StartInDebugMode()
+        Dim frm As MainForm = StartInDebugMode()
         frm.DebugUserXmlMenuItem.PerformClick()
         Dim userView As TextPrintForm = Opened(Of TextPrintForm)()
         Assert.Equal(File.ReadAllText(AppState.nsFileToUserXML).Replace(vbCrLf, vbLf).TrimEnd(), userView.tbOUTPUT.Text.Replace(vbCrLf, vbLf).TrimEnd())
@@ -78,7 +78,7 @@ Public Class DebugTests
 
     <Fact>
     Public Sub GanttViewDrawsBothRangeBarSeries()
-        Dim frm As MainForm2 = StartInDebugMode()
+        Dim frm As MainForm = StartInDebugMode()
         frm.DebugGanttMenuItem.PerformClick()
 
         Dim view As ChartForm = Opened(Of ChartForm)()
@@ -100,7 +100,7 @@ Public Class DebugTests
 
     <Fact>
     Public Sub AboutShowsTheLogoAndBothTexts()
-        Dim frm As MainForm2 = StartMainForm()
+        Dim frm As MainForm = StartMainForm()
         Dim tabs As Integer, logo As Image = Nothing, credits As String = Nothing, eula As String = Nothing
         WhenShown("AboutForm", Sub(f)
                                    Dim about As AboutForm = CType(f, AboutForm)

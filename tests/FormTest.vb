@@ -34,8 +34,8 @@ Public MustInherit Class FormTest
     ''' <summary>
     ''' Opens the main window on this test's folder, as the start does after the splash.
     ''' </summary>
-    Friend Function StartMainForm() As MainForm2
-        Dim frm As New MainForm2
+    Friend Function StartMainForm() As MainForm
+        Dim frm As New MainForm
         frm.Show()
         Application.DoEvents()
         Return frm

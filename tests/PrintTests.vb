@@ -12,7 +12,7 @@ Public Class PrintTests
     ''' <summary>
     ''' A saved plan of three tasks with forty subtasks each, too long for one page.
     ''' </summary>
-    Private Function StartWithLongPlan() As MainForm2
+    Private Function StartWithLongPlan() As MainForm
         Dim db As New clsDATABASE With {.Name = "Plan"}
         For i As Integer = 1 To 3
             Dim top As New clsTASK With {.Predecessor = db.ID, .Subject = "Task " & i, .Priority = 1}
@@ -50,7 +50,7 @@ Public Class PrintTests
 
     <Fact>
     Public Sub PreviewRunsAPlanOverSeveralPagesAndStepsThroughThem()
-        Dim frm As MainForm2 = StartWithLongPlan()
+        Dim frm As MainForm = StartWithLongPlan()
         Dim pages As Integer
         Dim startPages As New List(Of Integer)
         WhenShown("PrintPreviewForm", Sub(f)
@@ -129,7 +129,7 @@ Public Class PrintTests
 
     <Fact>
     Public Sub PrintingAfterOkSendsEveryPageToThePrinter()
-        Dim frm As MainForm2 = StartWithLongPlan()
+        Dim frm As MainForm = StartWithLongPlan()
         Dim before As String() = Directory.GetFiles(Printed, "*.pdf")
         WhenShown("PrintPreviewForm", Sub(f)
                                           WhenShown("DialogForm", AddressOf ClickOk)

@@ -3,7 +3,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub MainWindowCreatesBothFilesAndShowsTheRoot()
-        Dim frm As MainForm2 = StartMainForm()
+        Dim frm As MainForm = StartMainForm()
 
         Assert.True(File.Exists(Folder & StringLookup.GetString(-221895484)))
         Assert.True(File.Exists(Folder & StringLookup.GetString(-221895929)))
@@ -22,7 +22,7 @@ Public Class StartTests
         db.TaskAdd(New clsTASK With {.Predecessor = db.Tasks(0).ID, .Subject = "Child", .Progress = 100})
         Assert.True(AppUtilities.SaveDatabase(Folder & StringLookup.GetString(-221895484), db))
 
-        Dim frm As MainForm2 = StartMainForm()
+        Dim frm As MainForm = StartMainForm()
 
         Dim root As TreeNode = frm.TaskTree.Nodes(0)
         Assert.Equal("Plan", root.Text)
@@ -37,7 +37,7 @@ Public Class StartTests
         File.WriteAllText(Folder & StringLookup.GetString(-221895484), "<DataBase><Tasks>")
         AnswerMessageBox(DialogResult.OK)
 
-        Dim frm As MainForm2 = StartMainForm()
+        Dim frm As MainForm = StartMainForm()
 
         Assert.Equal({StringLookup.GetString(-221893749)}, Captions)
         Assert.Equal(0, frm.TaskTree.Nodes(0).Nodes.Count)

@@ -20,8 +20,8 @@ Public Class TaskTests
         Return db.Tasks
     End Function
 
-    Private Function StartWithTasks() As MainForm2
-        Dim frm As MainForm2 = StartMainForm()
+    Private Function StartWithTasks() As MainForm
+        Dim frm As MainForm = StartMainForm()
         FillEditor("Alpha", high:=True)
         frm.NewTaskButton.PerformClick()
         frm.TaskTree.SelectedNode = Find(frm.TaskTree, "Alpha")
@@ -35,7 +35,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub NewTaskGoesUnderTheSelectedTaskAndIsSaved()
-        Dim frm As MainForm2 = StartWithTasks()
+        Dim frm As MainForm = StartWithTasks()
 
         Dim alpha As TaskNode = Find(frm.TaskTree, "Alpha")
         Assert.Same(frm.TaskTree.Nodes(0), alpha.Parent)
@@ -51,7 +51,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub EmptySubjectIsRefusedAndTheEditorStaysOpen()
-        Dim frm As MainForm2 = StartMainForm()
+        Dim frm As MainForm = StartMainForm()
         Dim stillOpen As Boolean
         Dim boxColor As Color
         WhenShown("TaskEditForm", Sub(f)
@@ -70,7 +70,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub EditChangesTheTaskInPlaceAndStrikesOutDoneTasks()
-        Dim frm As MainForm2 = StartWithTasks()
+        Dim frm As MainForm = StartWithTasks()
         frm.TaskTree.SelectedNode = Find(frm.TaskTree, "Beta")
         FillEditor("Beta done", high:=True, progress:=100)
         frm.OpenMenuItem.PerformClick()
@@ -88,7 +88,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub DeleteRemovesTheTaskWithItsSubtasksOnlyAfterYes()
-        Dim frm As MainForm2 = StartWithTasks()
+        Dim frm As MainForm = StartWithTasks()
         frm.TaskTree.SelectedNode = Find(frm.TaskTree, "Beta")
         AnswerMessageBox(DialogResult.No)
         frm.DeleteMenuItem.PerformClick()
@@ -105,7 +105,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub RootHasNoTreeMenu()
-        Dim frm As MainForm2 = StartWithTasks()
+        Dim frm As MainForm = StartWithTasks()
         For Each node As TreeNode In {frm.TaskTree.Nodes(0), Find(frm.TaskTree, "Alpha")}
             Dim p As Point = node.Bounds.Location + New Size(5, 5)
             Raise(frm.TaskTree, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, p.X, p.Y, 0))
@@ -114,7 +114,7 @@ Public Class TaskTests
         Next
     End Sub
 
-    Private Sub Drop(ByVal frm As MainForm2, ByVal dragged As TaskNode, ByVal target As TaskNode)
+    Private Sub Drop(ByVal frm As MainForm, ByVal dragged As TaskNode, ByVal target As TaskNode)
         AppState.nsDragNode = dragged
         Dim p As Point = frm.TaskTree.PointToScreen(target.Bounds.Location + New Size(5, 5))
         Raise(frm.TaskTree, "OnDragDrop", New DragEventArgs(New DataObject(dragged.Clone()), 0, p.X, p.Y, DragDropEffects.Move, DragDropEffects.Move))
@@ -122,7 +122,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub DraggingOverATaskOffersAMove()
-        Dim frm As MainForm2 = StartWithTasks()
+        Dim frm As MainForm = StartWithTasks()
         Dim target As TaskNode = Find(frm.TaskTree, "Alpha")
         Dim p As Point = frm.TaskTree.PointToScreen(target.Bounds.Location + New Size(5, 5))
         Dim e As New DragEventArgs(New DataObject(Find(frm.TaskTree, "Gamma").Clone()), 0, p.X, p.Y, DragDropEffects.Move, DragDropEffects.None)
@@ -135,7 +135,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub DroppingATaskOnAnotherMakesItAChildAfterYes()
-        Dim frm As MainForm2 = StartWithTasks()
+        Dim frm As MainForm = StartWithTasks()
         Dim alphaID As String = Find(frm.TaskTree, "Alpha").GetID()
         AnswerMessageBox(DialogResult.Yes)
 
@@ -148,7 +148,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub DroppingOntoItselfOrItsSubtaskIsRefused()
-        Dim frm As MainForm2 = StartWithTasks()
+        Dim frm As MainForm = StartWithTasks()
         Dim before As String = File.ReadAllText(AppState.nsFileToDBXML)
         AnswerMessageBox(DialogResult.OK)
         Drop(frm, Find(frm.TaskTree, "Alpha"), Find(frm.TaskTree, "Gamma"))
@@ -161,7 +161,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub MoveRulesRefuseTheRootItselfAndOwnSubtasks()
-        Dim frm As MainForm2 = StartWithTasks()
+        Dim frm As MainForm = StartWithTasks()
         Dim root As TaskNode = CType(frm.TaskTree.Nodes(0), TaskNode)
         Dim alpha As TaskNode = Find(frm.TaskTree, "Alpha")
         Dim beta As TaskNode = Find(frm.TaskTree, "Beta")
@@ -177,7 +177,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub SearchMarksMatchesBelowTheRootAndCountsThem()
-        Dim frm As MainForm2 = StartWithTasks()
+        Dim frm As MainForm = StartWithTasks()
         frm.SearchTextBox.Text = "AMM"
         frm.SearchButton.PerformClick()
 
@@ -197,7 +197,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub SearchWithoutMatchOffersANewTaskUnderTheRoot()
-        Dim frm As MainForm2 = StartWithTasks()
+        Dim frm As MainForm = StartWithTasks()
         frm.TaskTree.SelectedNode = Find(frm.TaskTree, "Beta")
         frm.SearchTextBox.Text = "Delta"
         AnswerMessageBox(DialogResult.Yes)
@@ -210,7 +210,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub ClosingAfterYesSavesTheTreeStateAndTheNextStartRestoresIt()
-        Dim frm As MainForm2 = StartWithTasks()
+        Dim frm As MainForm = StartWithTasks()
         Find(frm.TaskTree, "Alpha").Expand()
         Find(frm.TaskTree, "Beta").Collapse()
         frm.TaskTree.SelectedNode = Find(frm.TaskTree, "Beta")
@@ -227,7 +227,7 @@ Public Class TaskTests
         AppState.nsDBTask = New clsDATABASE
         AppState.nsDBUser = New clsUSER
         AppState.nsSelectedTask = String.Empty
-        Dim again As MainForm2 = StartMainForm()
+        Dim again As MainForm = StartMainForm()
         Assert.True(Find(again.TaskTree, "Alpha").IsExpanded)
         Assert.False(Find(again.TaskTree, "Beta").IsExpanded)
         Assert.Equal("Beta", again.TaskTree.SelectedNode.Text)
@@ -235,7 +235,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub ReloadKeepsExpansionAndSelectionAndTheClockRenews()
-        Dim frm As MainForm2 = StartWithTasks()
+        Dim frm As MainForm = StartWithTasks()
         Find(frm.TaskTree, "Alpha").Expand()
         Find(frm.TaskTree, "Beta").Collapse()
         frm.TaskTree.SelectedNode = Find(frm.TaskTree, "Alpha")
@@ -254,7 +254,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub HideMinimisesAndTheTrayIconRestoresMaximised()
-        Dim frm As MainForm2 = StartMainForm()
+        Dim frm As MainForm = StartMainForm()
         Assert.True(WaitFor(Function() frm.WindowState = FormWindowState.Maximized))
         frm.HideButton.PerformClick()
         Assert.True(WaitFor(Function() frm.WindowState = FormWindowState.Minimized))
@@ -266,7 +266,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub MonitorButtonShowsOnlyWithScreensToMoveTo()
-        Dim frm As MainForm2 = StartMainForm()
+        Dim frm As MainForm = StartMainForm()
         Assert.Equal(Screen.AllScreens.Length > 1, frm.MonitorButton.Visible)
 
         Raise(frm, "MonitorButton_Click", frm.MonitorButton, EventArgs.Empty)

@@ -4,7 +4,7 @@ Imports bririRex.QUAVEVIO.clsCLASSES
 ''' Main window. Shows the task database as a tree and keeps the user's expansion and selection
 ''' state in the user file between sessions.
 ''' </summary>
-Friend Class MainForm2
+Friend Class MainForm
 
     ' переменные для расчета позиции окна
     Private nsScreen_Current As Integer = 0    ' 0 - номер монитора по умолчанию
@@ -44,7 +44,7 @@ Friend Class MainForm2
         RefrershScreenPosition()
     End Sub
 
-    Private Sub MainForm2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' выставление заголовка
         Me.Icon = AppResources.GetIcon()
@@ -134,7 +134,7 @@ Friend Class MainForm2
 
     End Sub
 
-    Private Sub MainForm2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) _
+    Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) _
         Handles Me.FormClosing
         Dim res As DialogResult
         res = MessageBox.Show(StringLookup.GetString(-221895880), _
