@@ -202,7 +202,7 @@ Friend Class MainForm
     End Sub
 
     Private Sub DebugTasksMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DebugTasksMenuItem.Click
-        Dim frm As New TaskListForm2
+        Dim frm As New TaskLogForm
         frm.Show()
     End Sub
 

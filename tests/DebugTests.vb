@@ -25,7 +25,7 @@ Public Class DebugTests
         Dim frm As MainForm = StartInDebugMode()
         frm.DebugTasksMenuItem.PerformClick()
 
-        Dim view As TaskListForm2 = Opened(Of TaskListForm2)()
+        Dim view As TaskLogForm = Opened(Of TaskLogForm)()
         Dim tasks As List(Of clsTASK) = AppState.nsDBTask.Tasks
         Dim nl As String = Environment.NewLine
         Assert.Equal("0: Alpha" & nl & "ID: " & tasks(0).ID & nl & "PREDECESSOR: " & tasks(0).Predecessor & nl & nl &

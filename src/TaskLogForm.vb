@@ -1,6 +1,6 @@
-Partial Class TaskListForm2
+Partial Class TaskLogForm
 
-    Private Sub frmLOG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub TaskLogForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Icon = AppResources.GetIcon()
 
@@ -8,12 +8,12 @@ Partial Class TaskListForm2
 
         System.Windows.Forms.Application.DoEvents()
 
-        viewFILE()
+        ShowTasks()
 
 
     End Sub
 
-    Private Sub viewFILE()
+    Private Sub ShowTasks()
 
         tbOUTPUT.Clear()
 
@@ -35,7 +35,7 @@ Partial Class TaskListForm2
 
     End Sub
 
-    Private Sub frmLOG_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub TaskLogForm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Dispose()
     End Sub
 End Class

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Friend NotInheritable Class TaskListForm2
+Partial Friend NotInheritable Class TaskLogForm
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -38,7 +38,7 @@ Partial Friend NotInheritable Class TaskListForm2
         Me.tbOUTPUT.Size = New System.Drawing.Size(707, 310)
         Me.tbOUTPUT.TabIndex = 3
         '
-        'TaskListForm2
+        'TaskLogForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
