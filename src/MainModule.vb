@@ -1,4 +1,4 @@
-Module Program2
+Module MainModule
 
     ''' <summary>
     ''' Windows Forms needs an STA thread; this attribute only counts on the entry point.
