@@ -3,8 +3,8 @@
 ''' </summary>
 Friend NotInheritable Class AppState
     Public Shared nsDebugMode As Boolean
-    Public Shared FULL_APP_SESSION4X As SplashForm
-    Public Shared FULL_CONFIGx4 As MainForm
+    Public Shared nsSplashForm As SplashForm
+    Public Shared nsMainForm As MainForm
     Public Shared configROOT As String
     Public Shared configPATH As String
     Public Shared logPATH As String

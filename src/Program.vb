@@ -19,7 +19,7 @@ Public NotInheritable Class Program
         AddHandler System.Windows.Forms.Application.ThreadException, New Threading.ThreadExceptionEventHandler(AddressOf Thread_ThreadException)
         ' Registered before any form exists, so errors from the splash and the main window reach
         ' these handlers.
-        AddHandler System.AppDomain.CurrentDomain.UnhandledException, New UnhandledExceptionEventHandler(AddressOf Thread_UnhandController)
+        AddHandler System.AppDomain.CurrentDomain.UnhandledException, New UnhandledExceptionEventHandler(AddressOf Thread_UnhandledException)
         ' Runs a full collection every time the message queue goes empty.
         AddHandler System.Windows.Forms.Application.Idle, New EventHandler(AddressOf Thread_IdleGarbageMonitor)
 
@@ -33,8 +33,8 @@ Public NotInheritable Class Program
         End If
 
 
-        AppState.FULL_APP_SESSION4X = New SplashForm()
-        AppState.FULL_APP_SESSION4X.Show()
+        AppState.nsSplashForm = New SplashForm()
+        AppState.nsSplashForm.Show()
 
 
         ' With a StartupPath of C:\App, logPATH becomes C:\App\client\LOG\.
@@ -53,16 +53,16 @@ Public NotInheritable Class Program
         AppUtilities.EnsureDirectory(AppState.incPATH)
         AppUtilities.EnsureDirectory(AppState.insPATH)
 
-        AppState.FULL_CONFIGx4 = New MainForm()
+        AppState.nsMainForm = New MainForm()
 
-        ' Blocks until the main form closes; only then does CLEAN_UPX4 run.
-        System.Windows.Forms.Application.Run(AppState.FULL_CONFIGx4)
+        ' Blocks until the main form closes; only then does CleanUp run.
+        System.Windows.Forms.Application.Run(AppState.nsMainForm)
 
-        CLEAN_UPX4()
+        CleanUp()
 
     End Sub
 
-    Private Shared Sub CLEAN_UPX4()
+    Private Shared Sub CleanUp()
 
         'CODE TO BE EXECUTED ON EXIT
 
@@ -108,7 +108,7 @@ Public NotInheritable Class Program
     ''' <summary>
     ''' ExceptionObject is typed Object and need not be an Exception, so only its ToString is used.
     ''' </summary>
-    Private Shared Sub Thread_UnhandController(ByVal sender As Object, ByVal e As UnhandledExceptionEventArgs)
+    Private Shared Sub Thread_UnhandledException(ByVal sender As Object, ByVal e As UnhandledExceptionEventArgs)
         'DO SOMETHING WITH THE UNHANDLED EXCEPTIONS
 
         Dim strERR As String = String.Empty
