@@ -10,7 +10,7 @@ Friend Class MainForm
     Private nsScreen_Current As Integer = 0    ' 0 - номер монитора по умолчанию
     Private nsScreen_Cnt As Integer = 0       ' общее число мониторов
 
-    Private Sub RefrershScreenPosition()
+    Private Sub RefreshScreenPosition()
 
         ' запомним число мониторов
         nsScreen_Cnt = Screen.AllScreens.Length
@@ -40,8 +40,8 @@ Friend Class MainForm
     ''' Signature matching SystemEvents.DisplaySettingsChanged, so the button and window position
     ''' are recalculated when monitors change.
     ''' </summary>
-    Private Sub RefrershScreenPosition_Event(ByVal sender As Object, ByVal e As System.EventArgs)
-        RefrershScreenPosition()
+    Private Sub RefreshScreenPosition_Event(ByVal sender As Object, ByVal e As System.EventArgs)
+        RefreshScreenPosition()
     End Sub
 
     Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -62,7 +62,7 @@ Friend Class MainForm
         ' выставление режимов
         ' отлавливаем смену мониторов
         AddHandler Microsoft.Win32.SystemEvents.DisplaySettingsChanged, _
-            AddressOf RefrershScreenPosition_Event
+            AddressOf RefreshScreenPosition_Event
 
         ' отладка
         If AppState.nsDebugMode = True Then
@@ -113,11 +113,11 @@ Friend Class MainForm
             AppUtilities.RestoreExpandedState(TaskTree)
         End If
 
-        RefrershScreenPosition()
+        RefreshScreenPosition()
 
         If AppState.nsTaskListForm IsNot Nothing Then AppState.nsTaskListForm.Close()
         ' Filled now because the timer first ticks only after 30 seconds.
-        LastTasks()
+        ShowDateTime()
 
         ' With no saved position, the root, which RefreshTree always adds, is selected.
         If AppState.nsDBUser.TVPosition = String.Empty Then
@@ -159,10 +159,10 @@ Friend Class MainForm
     End Sub
 
     Private Sub RefreshTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshTimer.Tick
-        LastTasks()
+        ShowDateTime()
     End Sub
 
-    Private Sub LastTasks()
+    Private Sub ShowDateTime()
 
         ' установка времени
         DateTimeLabel.Text = Date.Now.ToShortDateString & StringLookup.GetString(-221893360) & _
@@ -170,18 +170,18 @@ Friend Class MainForm
 
     End Sub
 
-    Private Sub frmTaskDetail(ByVal sID As String)
+    Private Sub EditTask(ByVal sID As String)
 
-        Dim item As clsTASK = New clsTASK
-        Dim frm_ As TaskEditForm = New TaskEditForm
+        Dim item As clsTASK
+        Dim frm As TaskEditForm = New TaskEditForm
 
         ' Linear search by ID. Only the first match opens, and an unknown ID opens nothing.
         For Each item In AppState.nsDBTask.Tasks
             If item.ID = sID Then
-                frm_.Name = StringLookup.GetString(-221895901)
-                frm_.Mode = StringLookup.GetString(-221895848)
-                frm_.Task = item
-                frm_.ShowDialog()
+                frm.Name = StringLookup.GetString(-221895901)
+                frm.Mode = StringLookup.GetString(-221895848)
+                frm.Task = item
+                frm.ShowDialog()
                 ' The editor may have changed the task, so the tree is rebuilt with the state
                 ' kept.
                 UpdateListTask()
@@ -189,7 +189,7 @@ Friend Class MainForm
             End If
         Next
         ' No task matched, so the editor was never shown and is released here.
-        frm_.Dispose()
+        frm.Dispose()
 
     End Sub
 
@@ -319,8 +319,8 @@ Friend Class MainForm
             MessageLabel.Text = StringLookup.GetString(-221895858) & e.Node.Text
             ' A node without a Tag throws here. The Catch then falls back to the root task's name
             ' and ID.
-            Dim selectedMenode As String = e.Node.Tag.ToString
-            AppState.nsSelectedTask = selectedMenode
+            Dim selectedID As String = e.Node.Tag.ToString
+            AppState.nsSelectedTask = selectedID
         Catch ex As Exception
             MessageLabel.Text = StringLookup.GetString(-221895858) & AppState.nsDBTask.Name
             AppState.nsSelectedTask = AppState.nsDBTask.ID
@@ -328,7 +328,7 @@ Friend Class MainForm
     End Sub
 
     Private Sub TaskTree_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TaskTree.DoubleClick
-        frmTaskDetail()
+        EditTask()
     End Sub
 
     Private Sub TaskTree_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TaskTree.MouseDown
@@ -381,8 +381,8 @@ Friend Class MainForm
                                 StringLookup.GetString(-221895783), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 ' первый проход - один элемент
                 For Each Item As clsTASK In AppState.nsDBTask.Tasks
-                    If Item.ID = AppState.nsDragNode.GetId() Then
-                        Item.Predecessor = AppState.nsDropNode.GetId()
+                    If Item.ID = AppState.nsDragNode.GetID() Then
+                        Item.Predecessor = AppState.nsDropNode.GetID()
                         AppUtilities.SaveDatabase(AppState.nsFileToDBXML, AppState.nsDBTask)
                         Exit For
                     End If
@@ -391,11 +391,11 @@ Friend Class MainForm
             ' The tree is rebuilt even when the user answers No, so the drop-preview selection
             ' made in DragOver is discarded.
             RefreshTree()
-            AppUtilities.SelectMatchingNodes(TaskTree, AppState.nsDropNode.GetId(), 1)
+            AppUtilities.SelectMatchingNodes(TaskTree, AppState.nsDropNode.GetID(), 1)
         Else
             MessageBox.Show(StringLookup.GetString(-221895805), _
                                     StringLookup.GetString(-221893749), MessageBoxButtons.OK, MessageBoxIcon.Error)
-            AppUtilities.SelectMatchingNodes(TaskTree, AppState.nsDragNode.GetId(), 1)
+            AppUtilities.SelectMatchingNodes(TaskTree, AppState.nsDragNode.GetID(), 1)
 
         End If
         ' Expansion and selection come from the state captured in ItemDrag, because RefreshTree
@@ -428,7 +428,7 @@ Friend Class MainForm
     End Sub
 
     Private Sub OpenMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenMenuItem.Click
-        frmTaskDetail()
+        EditTask()
     End Sub
 
     Private Sub AddMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddMenuItem.Click
@@ -460,11 +460,11 @@ Friend Class MainForm
         End Try
     End Sub
 
-    Private Sub frmTaskDetail()
+    Private Sub EditTask()
         Dim sID As String = String.Empty
         Dim Node As TaskNode = CType(TaskTree.SelectedNode, TaskNode)
         sID = Node.Tag.ToString
-        frmTaskDetail(sID)
+        EditTask(sID)
     End Sub
 
     Private Sub NewTask(ByVal predecessor As String, ByVal subject As String)
@@ -495,9 +495,9 @@ Friend Class MainForm
                          MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, _
                          MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
 
-            Dim NodeParrent As TaskNode
+            Dim NodeParent As TaskNode
             ' The parent is taken before removal, because the selected node leaves the tree.
-            NodeParrent = CType(TaskTree.SelectedNode.Parent, TaskNode)
+            NodeParent = CType(TaskTree.SelectedNode.Parent, TaskNode)
             deleteItems.Clear()
             ' The whole subtree is collected, so descendants are deleted from the database along
             ' with the node.
@@ -505,7 +505,7 @@ Friend Class MainForm
 
             For Each NodeItem As TaskNode In deleteItems
                 Try
-                    AppState.nsDBTask.TaskDel(NodeItem.GetId())
+                    AppState.nsDBTask.TaskDel(NodeItem.GetID())
                     NodeItem.Remove()
                 Catch ex As Exception
 
@@ -513,14 +513,14 @@ Friend Class MainForm
             Next
 
             deleteItems.Clear()
-            TaskTree.SelectedNode = NodeParrent
+            TaskTree.SelectedNode = NodeParent
 
             'сохраняем значение
             AppUtilities.SaveDatabase(AppState.nsFileToDBXML, AppState.nsDBTask)
             TaskTree.Select()
 
             ' всплытие
-            AppUtilities.SelectMatchingNodes(TaskTree, NodeParrent.GetId(), 1)
+            AppUtilities.SelectMatchingNodes(TaskTree, NodeParent.GetID(), 1)
 
         End If
         ' перерисовка!
