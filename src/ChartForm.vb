@@ -5,7 +5,7 @@ Friend Class ChartForm
     ''' X is the row and the two Y values are the start and end dates; repeating an X, as row 1
     ''' does, adds a second bar to that row.
     ''' </summary>
-    Private Sub REFRECRT()
+    Private Sub RefreshChart()
         Dim D As Date = Date.Now
         Dim TODAY As Date = D.Date
 
@@ -54,7 +54,7 @@ Friend Class ChartForm
 
         Application.DoEvents()
 
-        REFRECRT()
+        RefreshChart()
     End Sub
 
     Private Sub ChartForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed

@@ -77,10 +77,10 @@ Friend Class TaskEditForm
     End Sub
 
     Private Sub btACCEPT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btACCEPT.Click
-        Call btACCEPT_FUN()
+        Call AcceptTask()
     End Sub
 
-    Private Sub btACCEPT_FUN()
+    Private Sub AcceptTask()
         Call SetTask()
 
         ' SetTask has already copied the fields, so a refused save still leaves Task changed. Only
@@ -108,7 +108,7 @@ Friend Class TaskEditForm
 
     Private Sub tbSUBJECT_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbSUBJECT.KeyPress
         ' Enter in the subject box accepts like the button.
-        If Convert.ToInt32(e.KeyChar) = 13 Then Call btACCEPT_FUN()
+        If Convert.ToInt32(e.KeyChar) = 13 Then Call AcceptTask()
     End Sub
 
     Private Sub tbSUBJECT_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSUBJECT.TextChanged

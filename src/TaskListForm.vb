@@ -23,11 +23,11 @@ Friend NotInheritable Class TaskListForm
         dgvLIST.DefaultCellStyle.SelectionForeColor = Color.White
     End Sub
 
-    Private Sub _QUIT(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub TaskListForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 
-    Private Sub _LOAD(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub TaskListForm_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Me.Icon = AppResources.GetIcon()
         Me.Text = AppUtilities.BuildHomeUrl() & " BY: "
         System.Windows.Forms.Application.DoEvents()

@@ -35,7 +35,7 @@ Partial Class TextPrintForm
 
     Private Sub btSAVE_Click(sender As Object, e As EventArgs) Handles BtSAVE.Click
 
-        Dim strContent As Byte()
+        Dim bytContent As Byte()
 
         ' FileMode.Create replaces any existing file, and GetBytes writes UTF-8 with no byte order
         ' mark.
@@ -43,9 +43,9 @@ Partial Class TextPrintForm
         Try
             fs = New FileStream(FilePath, FileMode.Create)
 
-            strContent = New UTF8Encoding().GetBytes(tbOUTPUT.[Text])
+            bytContent = New UTF8Encoding().GetBytes(tbOUTPUT.Text)
 
-            fs.Write(strContent, 0, strContent.Length)
+            fs.Write(bytContent, 0, bytContent.Length)
 
             MessageBox.Show("FILE SUCCESSFULLY SAVED!", "SAVED", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
