@@ -25,9 +25,9 @@ Partial Class PrintPreviewForm
         Me.PrnPreViewDoc = New System.Windows.Forms.PrintPreviewControl()
         Me.btPGDN = New ImageButton()
         Me.btPGUP = New ImageButton()
-        Me.btZOOMOUT = New ImageButton()
-        Me.btZOOM = New ImageButton()
         Me.btZOOMIN = New ImageButton()
+        Me.btZOOM = New ImageButton()
+        Me.btZOOMOUT = New ImageButton()
         Me.gbPRN_SETUP = New ImageButton()
         Me.gbPRN_PRINT = New ImageButton()
         Me.RTB = New LinkTextBox()
@@ -110,21 +110,21 @@ Partial Class PrintPreviewForm
         Me.btPGUP.Text = StringLookup.GetString(-221896395)
         Me.btPGUP.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         '
-        'btZOOMOUT
+        'btZOOMIN
         '
-        Me.btZOOMOUT.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btZOOMOUT.SetBorderColor(System.Drawing.Color.Silver)
-        Me.btZOOMOUT.SetTextColor(System.Drawing.Color.Black)
-        Me.btZOOMOUT.Image = CType(resources.GetObject(StringLookup.GetString(-221896404)), System.Drawing.Image)
-        Me.btZOOMOUT.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.btZOOMOUT.SetBackgroundColor(System.Drawing.Color.Transparent)
-        Me.btZOOMOUT.Location = New System.Drawing.Point(235, 310)
-        Me.btZOOMOUT.Name = StringLookup.GetString(-221896362)
-        Me.btZOOMOUT.SetHoverColor(System.Drawing.Color.DarkGray)
-        Me.btZOOMOUT.Size = New System.Drawing.Size(43, 43)
-        Me.btZOOMOUT.TabIndex = 7
-        Me.btZOOMOUT.Text = StringLookup.GetString(-221896378)
-        Me.btZOOMOUT.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btZOOMIN.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.btZOOMIN.SetBorderColor(System.Drawing.Color.Silver)
+        Me.btZOOMIN.SetTextColor(System.Drawing.Color.Black)
+        Me.btZOOMIN.Image = CType(resources.GetObject(StringLookup.GetString(-221896404)), System.Drawing.Image)
+        Me.btZOOMIN.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btZOOMIN.SetBackgroundColor(System.Drawing.Color.Transparent)
+        Me.btZOOMIN.Location = New System.Drawing.Point(235, 310)
+        Me.btZOOMIN.Name = StringLookup.GetString(-221896362)
+        Me.btZOOMIN.SetHoverColor(System.Drawing.Color.DarkGray)
+        Me.btZOOMIN.Size = New System.Drawing.Size(43, 43)
+        Me.btZOOMIN.TabIndex = 7
+        Me.btZOOMIN.Text = StringLookup.GetString(-221896378)
+        Me.btZOOMIN.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         '
         'btZOOM
         '
@@ -142,21 +142,21 @@ Partial Class PrintPreviewForm
         Me.btZOOM.Text = StringLookup.GetString(-221896290)
         Me.btZOOM.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         '
-        'btZOOMIN
+        'btZOOMOUT
         '
-        Me.btZOOMIN.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btZOOMIN.SetBorderColor(System.Drawing.Color.Silver)
-        Me.btZOOMIN.SetTextColor(System.Drawing.Color.Black)
-        Me.btZOOMIN.Image = CType(resources.GetObject(StringLookup.GetString(-221896300)), System.Drawing.Image)
-        Me.btZOOMIN.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.btZOOMIN.SetBackgroundColor(System.Drawing.Color.Transparent)
-        Me.btZOOMIN.Location = New System.Drawing.Point(137, 310)
-        Me.btZOOMIN.Name = StringLookup.GetString(-221896257)
-        Me.btZOOMIN.SetHoverColor(System.Drawing.Color.DarkGray)
-        Me.btZOOMIN.Size = New System.Drawing.Size(43, 43)
-        Me.btZOOMIN.TabIndex = 5
-        Me.btZOOMIN.Text = StringLookup.GetString(-221896272)
-        Me.btZOOMIN.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btZOOMOUT.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.btZOOMOUT.SetBorderColor(System.Drawing.Color.Silver)
+        Me.btZOOMOUT.SetTextColor(System.Drawing.Color.Black)
+        Me.btZOOMOUT.Image = CType(resources.GetObject(StringLookup.GetString(-221896300)), System.Drawing.Image)
+        Me.btZOOMOUT.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btZOOMOUT.SetBackgroundColor(System.Drawing.Color.Transparent)
+        Me.btZOOMOUT.Location = New System.Drawing.Point(137, 310)
+        Me.btZOOMOUT.Name = StringLookup.GetString(-221896257)
+        Me.btZOOMOUT.SetHoverColor(System.Drawing.Color.DarkGray)
+        Me.btZOOMOUT.Size = New System.Drawing.Size(43, 43)
+        Me.btZOOMOUT.TabIndex = 5
+        Me.btZOOMOUT.Text = StringLookup.GetString(-221896272)
+        Me.btZOOMOUT.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         '
         'gbPRN_SETUP
         '
@@ -210,9 +210,9 @@ Partial Class PrintPreviewForm
         Me.ClientSize = New System.Drawing.Size(701, 365)
         Me.Controls.Add(Me.btPGDN)
         Me.Controls.Add(Me.btPGUP)
-        Me.Controls.Add(Me.btZOOMOUT)
-        Me.Controls.Add(Me.btZOOM)
         Me.Controls.Add(Me.btZOOMIN)
+        Me.Controls.Add(Me.btZOOM)
+        Me.Controls.Add(Me.btZOOMOUT)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.gbPRN_SETUP)
         Me.Controls.Add(Me.gbPRN_PRINT)
@@ -235,9 +235,9 @@ Partial Class PrintPreviewForm
     Friend WithEvents Panel1 As System.Windows.Forms.Panel 'PRINT PREVIEW PANEL
     Friend WithEvents RTB As LinkTextBox
     Friend WithEvents PrnPreViewDoc As System.Windows.Forms.PrintPreviewControl
-    Friend WithEvents btZOOMIN As ImageButton 'ZOOM IN BUTTON
-    Friend WithEvents btZOOM As ImageButton
     Friend WithEvents btZOOMOUT As ImageButton 'ZOOM OUT BUTTON
+    Friend WithEvents btZOOM As ImageButton
+    Friend WithEvents btZOOMIN As ImageButton 'ZOOM IN BUTTON
     Friend WithEvents btPGDN As ImageButton
     Friend WithEvents btPGUP As ImageButton
 

@@ -129,10 +129,10 @@ Friend NotInheritable Class PrintPreviewForm
 
     End Sub
 
-    Private Sub btZOOMIN_Click(sender As Object, e As System.EventArgs) Handles btZOOMIN.Click
+    Private Sub btZOOMOUT_Click(sender As Object, e As System.EventArgs) Handles btZOOMOUT.Click
 
-        ' Despite its name, this lowers the zoom: by 1 above 100%, otherwise by 0.25 with a floor
-        ' of 0.25. For example, 1.5 goes to 0.5 and 0.25 stays at 0.25.
+        ' Lowers the zoom: by 1 above 100%, otherwise by 0.25 with a floor of 0.25. For example,
+        ' 1.5 goes to 0.5 and 0.25 stays at 0.25.
         If zoomFactor > 1 Then zoomFactor -= 1 Else If zoomFactor <= 1 Then zoomFactor -= 0.25 : If zoomFactor < 0.25 Then zoomFactor = 0.25
 
         PrnPreViewDoc.Zoom = zoomFactor
@@ -149,7 +149,7 @@ Friend NotInheritable Class PrintPreviewForm
 
     End Sub
 
-    Private Sub btZOOMOUT_Click(sender As Object, e As System.EventArgs) Handles btZOOMOUT.Click
+    Private Sub btZOOMIN_Click(sender As Object, e As System.EventArgs) Handles btZOOMIN.Click
 
         ' This raises the zoom: by 1 from 100% up, capped at 5, and by 0.25 below 100%. For
         ' example, 0.75 goes to 1.0, then to 2.0.

@@ -102,7 +102,7 @@ Public Class PrintTests
     Public Sub ZoomButtonsStepTheZoomAndTheTitleShowsIt()
         Dim frm As PrintPreviewForm = OpenPreview("Plan")
         Dim zooms As New List(Of Double)
-        For Each button As ImageButton In {frm.btZOOMOUT, frm.btZOOMOUT, frm.btZOOMOUT, frm.btZOOMOUT, frm.btZOOMOUT, frm.btZOOMOUT, frm.btZOOMIN, frm.btZOOM, frm.btZOOMIN, frm.btZOOMIN, frm.btZOOMIN, frm.btZOOMIN}
+        For Each button As ImageButton In {frm.btZOOMIN, frm.btZOOMIN, frm.btZOOMIN, frm.btZOOMIN, frm.btZOOMIN, frm.btZOOMIN, frm.btZOOMOUT, frm.btZOOM, frm.btZOOMOUT, frm.btZOOMOUT, frm.btZOOMOUT, frm.btZOOMOUT}
             button.PerformClick()
             zooms.Add(frm.PrnPreViewDoc.Zoom)
         Next
