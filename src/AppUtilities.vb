@@ -478,7 +478,7 @@ Friend NotInheritable Class AppUtilities
         ' Only progress of exactly 100 adds strikeout. A priority outside -1 to 1 applies no color
         ' or font.
         Select Case intNodePriority
-            Case -1
+            Case clsTASK.PNSI.PRIORITY.LOW
                 If intNodeProgress = 100 Then
                     fntNode = New System.Drawing.Font(StringLookup.GetString(-221893298), 8, FontStyle.Strikeout)
                 Else
@@ -486,7 +486,7 @@ Friend NotInheritable Class AppUtilities
                 End If
                 rtb.SelectionColor = Color.Gray
                 rtb.SelectionFont = fntNode
-            Case 0
+            Case clsTASK.PNSI.PRIORITY.NORMAL
                 If intNodeProgress = 100 Then
                     fntNode = New System.Drawing.Font(StringLookup.GetString(-221893298), 8, FontStyle.Strikeout)
                 Else
@@ -494,7 +494,7 @@ Friend NotInheritable Class AppUtilities
                 End If
                 rtb.SelectionColor = Color.Black
                 rtb.SelectionFont = fntNode
-            Case 1
+            Case clsTASK.PNSI.PRIORITY.HIGH
                 If intNodeProgress = 100 Then
                     fntNode = New System.Drawing.Font(StringLookup.GetString(-221893298), 8, FontStyle.Bold Or FontStyle.Strikeout)
                 Else
@@ -544,10 +544,10 @@ Friend NotInheritable Class AppUtilities
                     Case strParentID
                         tnc = New TaskNode(child.ID, child.Predecessor, child.Subject)
 
-                        ' Priorities -1, 0 and 1 map to images 3, 2 and 1. Any other value keeps
+                        ' Priorities LOW, NORMAL and HIGH map to images 3, 2 and 1. Any other value keeps
                         ' the node's default image, color and font.
                         Select Case child.Priority
-                            Case -1
+                            Case clsTASK.PNSI.PRIORITY.LOW
                                 tnc.ImageIndex = 3
                                 tnc.SelectedImageIndex = 3
                                 If child.Progress = 100 Then
@@ -557,7 +557,7 @@ Friend NotInheritable Class AppUtilities
                                 End If
                                 tnc.ForeColor = Color.Gray
                                 tnc.NodeFont = fntNode
-                            Case 0
+                            Case clsTASK.PNSI.PRIORITY.NORMAL
                                 tnc.ImageIndex = 2
                                 tnc.SelectedImageIndex = 2
                                 If child.Progress = 100 Then
@@ -567,7 +567,7 @@ Friend NotInheritable Class AppUtilities
                                 End If
                                 tnc.ForeColor = Color.Black
                                 tnc.NodeFont = fntNode
-                            Case 1
+                            Case clsTASK.PNSI.PRIORITY.HIGH
                                 tnc.ImageIndex = 1
                                 tnc.SelectedImageIndex = 1
                                 If child.Progress = 100 Then

@@ -301,8 +301,8 @@ Friend Class MainForm
     Private Sub SearchTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SearchTextBox.KeyPress
         Dim s As String = String.Empty
         s = SearchTextBox.Text.ToLower
-        ' Character 13 is Enter. Other keys only edit the text.
-        If Convert.ToInt32(e.KeyChar) = 13 Then
+        ' Only Enter searches; other keys only edit the text.
+        If e.KeyChar = ControlChars.Cr Then
             If s = String.Empty Then
                 MessageLabel2.Text = String.Empty
                 ' перерисовываем дерево

@@ -108,7 +108,7 @@ Friend Class TaskEditForm
 
     Private Sub tbSUBJECT_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbSUBJECT.KeyPress
         ' Enter in the subject box accepts like the button.
-        If Convert.ToInt32(e.KeyChar) = 13 Then Call AcceptTask()
+        If e.KeyChar = ControlChars.Cr Then Call AcceptTask()
     End Sub
 
     Private Sub tbSUBJECT_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSUBJECT.TextChanged
