@@ -169,10 +169,10 @@ Friend NotInheritable Class AppUtilities
     ''' <summary>
     ''' Directory create.
     ''' </summary>
-    Public Shared Sub EnsureDirectory(ByVal strPatch As String)
+    Public Shared Sub EnsureDirectory(ByVal strPath As String)
         ' Does nothing when the directory already exists.
-        If Not System.IO.Directory.Exists(strPatch) Then
-            My.Computer.FileSystem.CreateDirectory(strPatch)
+        If Not System.IO.Directory.Exists(strPath) Then
+            My.Computer.FileSystem.CreateDirectory(strPath)
         End If
     End Sub
     ''' <summary>
@@ -439,17 +439,17 @@ Friend NotInheritable Class AppUtilities
     End Function
     Private Shared Function GetTaskProgress(ByVal strID As String) As Integer
         Dim ts As clsCLASSES.clsTASK
-        Dim intTaskProcess As Integer = 0
+        Dim intTaskProgress As Integer = 0
 
         ' The first task with the ID wins; 0 when none matches.
         For Each ts In AppState.nsDBTask.Tasks
             If ts.ID = strID Then
-                intTaskProcess = ts.Progress
+                intTaskProgress = ts.Progress
                 Exit For
             End If
         Next
 
-        Return intTaskProcess
+        Return intTaskProgress
     End Function
     ''' <summary>
     ''' Format and append Node in TextBox
@@ -612,25 +612,23 @@ Friend NotInheritable Class AppUtilities
     ''' <summary>
     ''' Child to the parent to not-moved TreeNode.
     ''' </summary>
-    Public Shared Function CanMoveNode(ByVal tv As System.Windows.Forms.TreeView, ByVal tnParent As TaskNode, ByVal tnChild As TaskNode) As Boolean
-        Dim bRet As Boolean = True
-
-        ' A node with no parent ID, such as the root, never accepts a move.
-        If tnParent.GetParentID() = String.Empty Then
+    Public Shared Function CanMoveNode(ByVal tv As System.Windows.Forms.TreeView, ByVal tnMoved As TaskNode, ByVal tnTarget As TaskNode) As Boolean
+        ' A node with no parent ID, such as the root, is never moved.
+        If tnMoved.GetParentID() = String.Empty Then
             Return False
         End If
 
-        If tnParent.Equals(tnChild) Then
+        If tnMoved.Equals(tnTarget) Then
             Return False
         End If
 
-        ' The move is refused when tnChild's current parent is tnParent itself or any node below
+        ' The move is refused when tnTarget's current parent is tnMoved itself or any node below
         ' it.
-        If IsOnPath(tnParent, tnChild) Then
+        If IsOnPath(tnMoved, tnTarget) Then
             Return False
         End If
 
-        Return bRet
+        Return True
     End Function
     ''' <summary>
     ''' Does the path for target tree.
@@ -653,17 +651,17 @@ Friend NotInheritable Class AppUtilities
     ''' <summary>
     ''' Child TreeNode ID == parent ID.
     ''' </summary>
-    Private Shared Sub CountMatches(ByRef Count As Integer, ByVal tnChild As TaskNode, ByVal tnParent As TaskNode)
+    Private Shared Sub CountMatches(ByRef Count As Integer, ByVal tnNode As TaskNode, ByVal tnTarget As TaskNode)
         Dim tn As TaskNode
 
-        ' tnChild is the subtree being walked, itself included; tnParent stays fixed and only its
+        ' tnNode is the subtree being walked, itself included; tnTarget stays fixed and only its
         ' parent ID is compared.
-        If tnParent.GetParentID() = tnChild.GetID() Then
+        If tnTarget.GetParentID() = tnNode.GetID() Then
             Count += 1
         End If
 
-        For Each tn In tnChild.Nodes
-            CountMatches(Count, tn, tnParent)
+        For Each tn In tnNode.Nodes
+            CountMatches(Count, tn, tnTarget)
         Next
     End Sub
 End Class

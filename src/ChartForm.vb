@@ -6,8 +6,7 @@ Friend Class ChartForm
     ''' does, adds a second bar to that row.
     ''' </summary>
     Private Sub RefreshChart()
-        Dim D As Date = Date.Now
-        Dim TODAY As Date = D.Date
+        Dim TODAY As Date = Date.Now.Date
 
         Me.CRT.Series("Appointment Incomplete").Points.AddXY(1, TODAY, TODAY.AddDays(5))
         Me.CRT.Series("Appointment Incomplete").Points.AddXY(2, TODAY.AddDays(5), TODAY.AddDays(7))

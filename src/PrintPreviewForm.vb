@@ -167,14 +167,7 @@ Friend NotInheritable Class PrintPreviewForm
 
     Private Function ZoomText(c As Double) As String
 
-        Dim cmd As String = String.Empty
-        Dim pt As Double = 0.0
-
-        pt = c * 100
-
-        cmd = pt.ToString + StringLookup.GetString(-221896517)
-
-        Return cmd
+        Return (c * 100).ToString + StringLookup.GetString(-221896517)
 
     End Function
 

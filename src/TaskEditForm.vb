@@ -50,8 +50,7 @@ Friend Class TaskEditForm
 
 
     Private Sub tbPROGRESS_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbPROGRESS.Scroll
-        Dim mVALUE As Integer = tbPROGRESS.Value
-        lbPROGRESS.Text = mVALUE.ToString & StringLookup.GetString(-221896517)
+        lbPROGRESS.Text = tbPROGRESS.Value.ToString & StringLookup.GetString(-221896517)
     End Sub
 
     Private Sub TaskEditForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

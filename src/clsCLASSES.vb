@@ -16,9 +16,7 @@ Public NotInheritable Class clsCLASSES
         Public Sub New()
             ' Each new instance gets a fresh upper-case GUID string. When XmlSerializer loads a
             ' file, it runs this constructor first and then overwrites ID with the stored value.
-            Dim G As New Guid
-            G = Guid.NewGuid
-            ID = G.ToString.ToUpper
+            ID = Guid.NewGuid.ToString.ToUpper
             Name = String.Empty
             ' Records the running assembly's version. A loaded file keeps the version it was saved
             ' with.
@@ -76,9 +74,7 @@ Public NotInheritable Class clsCLASSES
 <System.Xml.Serialization.XmlRoot("Task")> _
     Public Class clsTASK
         Public Sub New()
-            Dim G As New Guid
-            G = Guid.NewGuid
-            ID = G.ToString.ToUpper
+            ID = Guid.NewGuid.ToString.ToUpper
             Predecessor = String.Empty
             Subject = String.Empty
             Priority = 0
@@ -104,9 +100,7 @@ Public NotInheritable Class clsCLASSES
     Public Class clsUSER
         Public Sub New()
 
-            Dim G As New Guid
-            G = Guid.NewGuid
-            ID = G.ToString.ToUpper
+            ID = Guid.NewGuid.ToString.ToUpper
 
             TVPosition = String.Empty
             Nodes = New System.Collections.Generic.List(Of clsNODETV)
